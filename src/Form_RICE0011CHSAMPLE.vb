@@ -63,7 +63,6 @@ Public Class Form_RICE0011CHSAMPLE
     End Sub
 
     Private Sub fnSetIniFile()
-        Dim dialogBrowse As New Form_BROWSEINI
         ' A cancelled browse leaves the path empty, which closes the form. This also happens on a
         ' reload.
         m_strIniFilePath = ""
