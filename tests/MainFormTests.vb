@@ -64,7 +64,7 @@ Public Class MainFormTests
 
     Private Shared Sub AnswerSave(ByVal path As String)
         Answer("DialogForm", Sub(d)
-                                 Dim dialog = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+                                 Dim dialog = Member(d, "owner")
                                  Dim fields = GetType(FileDialog)
                                  CType(fields.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = path
                                  CType(fields.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
